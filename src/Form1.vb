@@ -12,9 +12,9 @@ Public Class Form1
         Lb_com3.Text = 0
         Lb_com4a.Text = 0
         Lb_com4b.Text = 0
-        ' Image.FromFile needs images\Pow_off.gif under the startup folder. A missing file throws
+        ' Image.FromFile needs images/Pow_off.gif under the startup folder. A missing file throws
         ' during load.
-        Bt_COM.Image = Image.FromFile(Application.StartupPath & "\images\Pow_off.gif")    'PowerOFF.gif
+        Bt_COM.Image = Image.FromFile(Application.StartupPath & "/images/Pow_off.gif")    'PowerOFF.gif
         OK_01.Text = 1
         OK_02.Text = 1
         OK_02cnt.Text = 0
@@ -75,7 +75,7 @@ Public Class Form1
         '自動切断
         If Lb_com4b.Text = 1 Then
             Lb_com4b.Text = 0
-            Bt_COM.Image = Image.FromFile(Application.StartupPath & "\images\Pow_off.gif")    'PowerOFF.gif
+            Bt_COM.Image = Image.FromFile(Application.StartupPath & "/images/Pow_off.gif")    'PowerOFF.gif
             Lb_com4a.Text = 0
             Tx_Com1.Text = ""
         End If
@@ -91,7 +91,7 @@ Public Class Form1
         ' With no selection there is no port name to open.
         If ListBox1.SelectedIndex = -1 Then
             MsgBox("接続先がありません", vbOKOnly, "COMポートエラー")
-            Bt_COM.Image = Image.FromFile(Application.StartupPath & "\images\Pow_off.gif")   'powerOFF.gif
+            Bt_COM.Image = Image.FromFile(Application.StartupPath & "/images/Pow_off.gif")   'powerOFF.gif
             SerialPort1.Close()
             Exit Sub
         End If
@@ -104,7 +104,7 @@ Public Class Form1
             End With
             Try
                 SerialPort1.Open()       'ポートを開く
-                Bt_COM.Image = Image.FromFile(Application.StartupPath & "\images\Pow_on.gif")       'powerON.gif
+                Bt_COM.Image = Image.FromFile(Application.StartupPath & "/images/Pow_on.gif")       'powerON.gif
                 Tx_Com1.Text = Lb_com3.Text & " で通信中"
                 Lb_com4a.Text = 1
                 Bt_color1()
@@ -115,11 +115,11 @@ Public Class Form1
                 Mood_T2.Enabled = True
             Catch ex As Exception
                 MessageBox.Show(ex.Message, "エラー")
-                Bt_COM.Image = Image.FromFile(Application.StartupPath & "\images\Pow_off.gif")   'powerOFF.gif
+                Bt_COM.Image = Image.FromFile(Application.StartupPath & "/images/Pow_off.gif")   'powerOFF.gif
                 Exit Sub
             End Try
         ElseIf SerialPort1.IsOpen = True Then
-            Bt_COM.Image = Image.FromFile(Application.StartupPath & "\images\Pow_off.gif")   'powerOFF.gif
+            Bt_COM.Image = Image.FromFile(Application.StartupPath & "/images/Pow_off.gif")   'powerOFF.gif
             Try
                 SerialPort1.Close()      'ポートを閉じる        powerOFF.gif
                 Tx_Com1.Text = ""
@@ -827,7 +827,7 @@ Public Class Form1
             Mood_T1.Enabled = False
             Mo_01.Text = 0
             MsgBox("基板から応答がありません", vbOKOnly, "基板接続エラー")
-            Bt_COM.Image = Image.FromFile(Application.StartupPath & "\images\Pow_off.gif")    'PowerOFF.gif
+            Bt_COM.Image = Image.FromFile(Application.StartupPath & "/images/Pow_off.gif")    'PowerOFF.gif
             Try
                 SerialPort1.Close()      'ポートを閉じる
                 Tx_Com1.Text = ""
