@@ -5,12 +5,14 @@ Public Class Rig
     Implements IDisposable
     Public Const Port As String = "/dev/ttyUSB9"
     Public Const BoardEnd As String = "/tmp/irboard-test"
-    Public ReadOnly Form As New Form1
+    Public ReadOnly Form As Form1
     Public ReadOnly Link As Process
     Public ReadOnly Board As Process
     Private ReadOnly BoardOutput As New Text.StringBuilder
 
     Public Sub New()
+        IO.File.Delete(Port)
+        IO.File.Delete(BoardEnd)
         Link = Process.Start("socat", "pty,raw,echo=0,link=" & Port & " pty,raw,echo=0,link=" & BoardEnd)
         Expect(Function() IO.File.Exists(Port) AndAlso IO.File.Exists(BoardEnd), "the link")
         Board = Process.Start(New ProcessStartInfo("mono", "IrBoard.exe " & BoardEnd) With {
@@ -23,6 +25,7 @@ Public Class Rig
                                               End Sub
         Board.BeginOutputReadLine()
         BoardSaid("board on")
+        Form = New Form1
         Form.Show()
     End Sub
 
@@ -58,6 +61,12 @@ Public Class Rig
         Board.StandardInput.Flush()
     End Sub
 
+    ' Has the board send a code typed to it, and waits for the hex on the form.
+    Public Sub Receive(ByVal line As String, ByVal hex As String)
+        Type(line)
+        Expect(Function() Form.Tx04.Text = hex, "hex " & hex)
+    End Sub
+
     ' Picks the link's port in the list, presses the power button, and waits for the board's
     ' answer to the receive-mode command that follows.
     Public Sub Connect()
@@ -65,14 +74,21 @@ Public Class Rig
         Form.ListBox1.SelectedItem = Port
         Raise(Form.ListBox1, "OnMouseClick")
         Form.Bt_COM.PerformClick()
-        Expect(Function() Form.Bt_M1.BackColor = Color.Lime, "receive mode")
+        Expect(Function() Form.Bt_M1.BackColor = Color.Lime, "receive mode after connecting")
+    End Sub
+
+    ' Presses a button that sends a command, and waits for the board's reply to paint it lime.
+    Public Shared Sub Press(ByVal button As Button)
+        button.PerformClick()
+        Expect(Function() button.BackColor = Color.Lime, button.Text & " answered")
     End Sub
 
     Public Shared Sub Raise(ByVal control As Control, ByVal handler As String)
         GetType(Control).GetMethod(handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(control, {New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)})
     End Sub
 
-    ' Runs the action, closes the message box it opens, and gives that box's caption and text.
+    ' Runs the action, waits for the message box that it opens (then or later), closes it, and
+    ' gives the box's caption and text.
     Public Shared Function Dialog(ByVal action As Action) As String
         Dim seen As String = Nothing
         Dim closer As New Timer With {.Interval = 100}
@@ -85,6 +101,7 @@ Public Class Rig
                                 End Sub
         closer.Start()
         action()
+        Expect(Function() seen IsNot Nothing, "a message box")
         closer.Dispose()
         Return seen
     End Function
@@ -103,7 +120,7 @@ Public Class Rig
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        Form.Dispose()
+        Form.Close()
         For Each p In {Board, Link}
             If Not p.HasExited Then p.Kill()
             p.WaitForExit()
