@@ -26,19 +26,13 @@ Public Class JobTests
         Using rig As New Rig()
             rig.Connect()
             rig.Receive("NEC 20DF10EF", "20DF10EF")
-            Rig.Same("00000100 11111011 00001000 11110111 ", rig.Form.Tx05.Text, "NEC bits")
-            Rig.Same("ビット数: 32", rig.Form.L_name1.Text, "NEC bit count")
-            Rig.Same("フォーマット： NEC", rig.Form.L_name2.Text, "NEC format")
+            rig.Shows("00000100 11111011 00001000 11110111 ", "ビット数: 32", "フォーマット： NEC")
             Rig.Pause(600)
             rig.Receive("家製協 400401000A0B", "400401000A0B")
-            Rig.Same("00000010 00100000 10000000 00000000 01010000 " & Environment.NewLine & "11010000 ", rig.Form.Tx05.Text, "家製協 bits")
-            Rig.Same("ビット数: 48", rig.Form.L_name1.Text, "家製協 bit count")
-            Rig.Same("フォーマット： 家製協", rig.Form.L_name2.Text, "家製協 format")
+            rig.Shows("00000010 00100000 10000000 00000000 01010000 " & Environment.NewLine & "11010000 ", "ビット数: 48", "フォーマット： 家製協")
             Rig.Pause(600)
             rig.Receive("NEC 20DF10EF 120", "16進数に変換できませんでした")
-            Rig.Same("2進数に変換できませんでした", rig.Form.Tx05.Text, "binary refused")
-            Rig.Same("ビット数: **", rig.Form.L_name1.Text, "bit count refused")
-            Rig.Same("フォーマット： *****", rig.Form.L_name2.Text, "format refused")
+            rig.Shows("2進数に変換できませんでした", "ビット数: **", "フォーマット： *****")
         End Using
     End Sub
 
@@ -47,9 +41,8 @@ Public Class JobTests
             rig.Connect()
             rig.Receive("NEC 20DF10EF", "20DF10EF")
             rig.Form.Bt_CLR1.PerformClick()
-            Rig.Same("", rig.Form.Tx02.Text & rig.Form.Tx04.Text & rig.Form.Tx05.Text, "displays")
-            Rig.Same("ビット数: ", rig.Form.L_name1.Text, "bit count")
-            Rig.Same("フォーマット：", rig.Form.L_name2.Text, "format")
+            Rig.Same("", rig.Form.Tx02.Text & rig.Form.Tx04.Text, "samples and hex")
+            rig.Shows("", "ビット数: ", "フォーマット：")
         End Using
     End Sub
 

@@ -67,6 +67,13 @@ Public Class Rig
         Expect(Function() Form.Tx04.Text = hex, "hex " & hex)
     End Sub
 
+    ' Checks the decoder's displays: the binary, the bit count and the format.
+    Public Sub Shows(ByVal binary As String, ByVal bitCount As String, ByVal format As String)
+        Same(binary, Form.Tx05.Text, "binary")
+        Same(bitCount, Form.L_name1.Text, "bit count")
+        Same(format, Form.L_name2.Text, "format")
+    End Sub
+
     ' Picks the link's port in the list, presses the power button, and waits for the board's
     ' answer to the receive-mode command that follows.
     Public Sub Connect()

@@ -1,8 +1,6 @@
 ' The rules that the jobs rest on, each group in one test, with signals written sample by sample
 ' on the board's end of the link as the board sends them.
 Public Class RuleTests
-    Private Const NoHex As String = "16進数に変換できませんでした"
-
     Public Sub LeaderLengthPicksTheFormat()
         Using rig As New Rig()
             rig.Connect()
@@ -32,7 +30,7 @@ Public Class RuleTests
             rig.Send(90, 45, 6, 17, 6, 17, 6, 17, 6, 17, 6, 17, 6, 17, 6, 17, 6, 17, 6, 6, 6, 17, 6, 60)
             Rig.Expect(Function() rig.Form.L_name1.Text = "ビット数: 10", "10 bits")
             Rig.Same("11111111 01 ", rig.Form.Tx05.Text, "bits")
-            Rig.Same(NoHex, rig.Form.Tx04.Text, "hex")
+            Rig.Same("16進数に変換できませんでした", rig.Form.Tx04.Text, "hex")
             Rig.Same(Color.Red, rig.Form.Tx04.ForeColor, "hex colour")
         End Using
     End Sub

@@ -13,6 +13,7 @@ Module IrBoard
     ' Marks and spaces in samples: leader mark, leader space, bit mark, space of a 0, space of a 1.
     Private ReadOnly Timings As New Dictionary(Of String, Integer()) From {
         {"NEC", {90, 45, 6, 6, 17}}, {"家製協", {34, 17, 4, 4, 13}}}
+    Private ReadOnly Commands As Byte() = {10, 20, 240, 250, 30, 31}
     Private ReadOnly Received As New Concurrent.BlockingCollection(Of Byte)
     Private Link As IO.FileStream
     Private SendMode As Boolean
@@ -54,7 +55,7 @@ Module IrBoard
                 burst.Add(value)
             Loop
             Dim command As Byte = burst(0)
-            If burst.Count = 1 AndAlso (command = 10 OrElse command = 20 OrElse command = 240 OrElse command = 250 OrElse command = 30 OrElse command = 31) Then
+            If burst.Count = 1 AndAlso Array.IndexOf(Commands, command) >= 0 Then
                 Select Case command
                     Case 10 : Format = "NEC"
                     Case 20 : Format = "家製協"
