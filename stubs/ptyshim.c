@@ -9,7 +9,9 @@
 #include <sys/ioctl.h>
 #include <unistd.h>
 
-static int lines = TIOCM_DSR | TIOCM_CTS | TIOCM_CD;
+#define ALWAYS_UP (TIOCM_DSR | TIOCM_CTS | TIOCM_CD)
+
+static int lines = ALWAYS_UP;
 
 int ioctl(int fd, unsigned long request, ...)
 {
@@ -26,9 +28,9 @@ int ioctl(int fd, unsigned long request, ...)
         int *bits = arg;
         switch (request) {
         case TIOCMGET: *bits = lines; return 0;
-        case TIOCMSET: lines = *bits | TIOCM_DSR | TIOCM_CTS | TIOCM_CD; return 0;
+        case TIOCMSET: lines = *bits | ALWAYS_UP; return 0;
         case TIOCMBIS: lines |= *bits; return 0;
-        case TIOCMBIC: lines &= ~*bits | TIOCM_DSR | TIOCM_CTS | TIOCM_CD; return 0;
+        case TIOCMBIC: lines &= ~*bits | ALWAYS_UP; return 0;
         }
     }
     errno = saved;
