@@ -58,13 +58,16 @@ Public Class Form1
             '何もしない
         ElseIf i = 0 Then                                                'COM接続が0の時
             ListBox1.Items.Clear()
+            If Lb_com4a.Text = 1 Then
+                Lb_com4b.Text = 1                                         '選択ポート位置にない
+            End If
         Else
             ListBox1.Items.Clear()
             For k = 0 To i - 1
                 ListBox1.Items.Add(str(k))                                   'ポートグループ作成
                 ' Lb_com4a is 1 only after a successful Open.
                 If Lb_com4a.Text = 1 Then
-                    If Lb_com3.Text = str(k) Then
+                    If Array.IndexOf(str, Lb_com3.Text) >= 0 Then
                         '何もしない
                     Else
                         Lb_com4b.Text = 1                                 '選択ポート位置にない
@@ -77,6 +80,11 @@ Public Class Form1
             Lb_com4b.Text = 0
             Bt_COM.Image = Image.FromFile(Application.StartupPath & "/images/Pow_off.gif")    'PowerOFF.gif
             Lb_com4a.Text = 0
+            Try
+                SerialPort1.Close()      'ポートを閉じる
+            Catch ex As Exception
+                MessageBox.Show(ex.Message, "エラー")
+            End Try
             Tx_Com1.Text = ""
         End If
     End Sub
@@ -205,7 +213,7 @@ Public Class Form1
 
     ''' <summary>
     ''' Reply 6 ends a code send. Bt_F2 says which channel button to grey. Clearing Bt_F1 unlocks
-    ''' all channel buttons, which stay locked until a 6 arrives.
+    ''' all channel buttons, which stay locked until a 6 arrives or コード送信 fails.
     ''' </summary>
     Private Sub ボタン処理()
         Dim moodd1 As Byte
@@ -681,8 +689,9 @@ Public Class Form1
 
     ''' <summary>
     ''' Turns Lb_Cord1 into bytes, two hex digits at a time, and writes them. Worked example: "A1B2"
-    ''' gives &amp;HA1, &amp;HB2. An even count of digits is expected. Convert.ToInt32 throws on a
-    ''' non-hex digit, before anything is written.
+    ''' gives &amp;HA1, &amp;HB2. An odd count of digits, a non-hex digit, a closed port or a failed
+    ''' write is shown as an error. No reply 6 comes then, so the channel is released as reply 6
+    ''' would release it.
     ''' </summary>
     Private Sub コード送信()
         Dim value As Byte
@@ -693,34 +702,38 @@ Public Class Form1
         Dim number1, number2, i, i2 As Integer
         Gomur1 = Lb_Cord1.Text
         number1 = Gomur1.Length
-        number2 = (number1 / 2)
+        number2 = Math.Ceiling(number1 / 2)
         ReDim output2(number2 - 1)
         number1 = 0
-        For i = 0 To (number2 - 1)
-            output1 = Gomur1.Substring(number1, 2)
-            'byte型変換
-            value = Convert.ToInt32(output1, 16)
-            output2(i) = value
-            number1 = number1 + 2
-        Next
+        Try
+            For i = 0 To (number2 - 1)
+                output1 = Gomur1.Substring(number1, 2)
+                'byte型変換
+                value = Convert.ToInt32(output1, 16)
+                output2(i) = value
+                number1 = number1 + 2
+            Next
 
-        If SerialPort1.IsOpen = True Then
-            ' With Mo_C2 = 1, the Tx_C2 number goes out first as one byte, so it must be 0-255.
-            ' The on-form caption gives it in ms.
-            If Mo_C2.Text = 1 Then
-                value2 = Tx_C2.Text
-                SerialPort1.Parity = IO.Ports.Parity.None      'パリティなし
-                ReDim output3(0)
-                output3(0) = value2
-                SerialPort1.Write(output3, 0, output3.Length)
-            End If
-            Try
+            If SerialPort1.IsOpen = True Then
+                ' With Mo_C2 = 1, the Tx_C2 number goes out first as one byte, so it must be 0-255.
+                ' The on-form caption gives it in ms.
+                If Mo_C2.Text = 1 Then
+                    value2 = Tx_C2.Text
+                    SerialPort1.Parity = IO.Ports.Parity.None      'パリティなし
+                    ReDim output3(0)
+                    output3(0) = value2
+                    SerialPort1.Write(output3, 0, output3.Length)
+                End If
                 SerialPort1.Parity = IO.Ports.Parity.None 'パリティなし
                 SerialPort1.Write(output2, 0, output2.Length)
-            Catch ex As Exception
-                Exit Sub
-            End Try
-        End If
+            Else
+                Throw New InvalidOperationException("接続先がありません")
+            End If
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "エラー")
+            Mo_02.Text = 6
+            ボタン処理()
+        End Try
     End Sub
 
     ''' <summary>

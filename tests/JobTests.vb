@@ -127,14 +127,34 @@ Public Class JobTests
             Rig.Expect(Function() rig.Form.Bt_ch3.BackColor = Grey, "reply 6")
             Rig.Raise(rig.Form.Bt_ch8, "OnMouseDown")
             rig.BoardSaid("send NEC 0102 once")
+            Rig.Expect(Function() rig.Form.Bt_ch8.BackColor = Grey, "reply 6 to 0102")
+            ' A code that does not go out shows an error and releases the channels, as reply 6 would.
+            rig.Form.Tx_ch4.Text = "20DF1"
+            Rig.Same(True, Rig.Dialog(Sub() Rig.Raise(rig.Form.Bt_ch4, "OnMouseDown")).StartsWith("エラー: "), "an odd digit count")
+            For Each p In {rig.Board, rig.Link}
+                p.Kill()
+                p.WaitForExit()
+            Next
+            Rig.Same(True, Rig.Dialog(Sub() Rig.Raise(rig.Form.Bt_ch8, "OnMouseDown")).StartsWith("エラー: "), "a write to a gone device")
+            rig.Form.Bt_COM.PerformClick()
+            Rig.Same("エラー: 接続先がありません", Rig.Dialog(Sub() Rig.Raise(rig.Form.Bt_ch8, "OnMouseDown")), "a closed port")
+            Rig.Same("0", rig.Form.Bt_F1.Text, "channels released")
         End Using
     End Sub
 
     Public Sub VanishedPortDisconnects()
         Using rig As New Rig()
             rig.Connect()
+            Process.Start("ln", "-s /dev/null /dev/ttyUSB8").WaitForExit()
+            Try
+                Rig.Expect(Function() rig.Form.ListBox1.Items.Contains("/dev/ttyUSB8"), "the new port")
+                Rig.Same(Rig.Port & " で通信中", rig.Form.Tx_Com1.Text, "status after another port came")
+            Finally
+                IO.File.Delete("/dev/ttyUSB8")
+            End Try
             IO.File.Delete(Rig.Port)
             Rig.Expect(Function() rig.Form.Tx_Com1.Text = "", "automatic disconnect")
+            Rig.Same(False, rig.Form.SerialPort1.IsOpen, "port open after it went")
             Rig.Same(False, rig.Form.ListBox1.Items.Contains(Rig.Port), "port listed")
         End Using
     End Sub
