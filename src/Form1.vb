@@ -65,15 +65,15 @@ Public Class Form1
             ListBox1.Items.Clear()
             For k = 0 To i - 1
                 ListBox1.Items.Add(str(k))                                   'ポートグループ作成
-                ' Lb_com4a is 1 only after a successful Open.
-                If Lb_com4a.Text = 1 Then
-                    If Array.IndexOf(str, Lb_com3.Text) >= 0 Then
-                        '何もしない
-                    Else
-                        Lb_com4b.Text = 1                                 '選択ポート位置にない
-                    End If
-                End If
             Next
+            ' Lb_com4a is 1 only after a successful Open.
+            If Lb_com4a.Text = 1 Then
+                If Array.IndexOf(str, Lb_com3.Text) >= 0 Then
+                    '何もしない
+                Else
+                    Lb_com4b.Text = 1                                     '選択ポート位置にない
+                End If
+            End If
         End If
         '自動切断
         If Lb_com4b.Text = 1 Then
