@@ -145,13 +145,7 @@ Public Class JobTests
     Public Sub VanishedPortDisconnects()
         Using rig As New Rig()
             rig.Connect()
-            Process.Start("ln", "-s /dev/null /dev/ttyUSB8").WaitForExit()
-            Try
-                Rig.Expect(Function() rig.Form.ListBox1.Items.Contains("/dev/ttyUSB8"), "the new port")
-                Rig.Same(Rig.Port & " で通信中", rig.Form.Tx_Com1.Text, "status after another port came")
-            Finally
-                IO.File.Delete("/dev/ttyUSB8")
-            End Try
+            rig.WithAnotherPort(Sub() Rig.Same(Rig.Port & " で通信中", rig.Form.Tx_Com1.Text, "status after another port came"))
             IO.File.Delete(Rig.Port)
             Rig.Expect(Function() rig.Form.Tx_Com1.Text = "", "automatic disconnect")
             Rig.Same(False, rig.Form.SerialPort1.IsOpen, "port open after it went")

@@ -56,6 +56,17 @@ Public Class Rig
                End Function, "the board saying " & text)
     End Sub
 
+    ' Runs the check while a second port, /dev/ttyUSB8, is listed beside the link's.
+    Public Sub WithAnotherPort(ByVal check As Action)
+        Process.Start("ln", "-s /dev/null /dev/ttyUSB8").WaitForExit()
+        Try
+            Expect(Function() Form.ListBox1.Items.Contains("/dev/ttyUSB8"), "the new port")
+            check()
+        Finally
+            IO.File.Delete("/dev/ttyUSB8")
+        End Try
+    End Sub
+
     Public Sub Type(ByVal line As String)
         Board.StandardInput.WriteLine(line)
         Board.StandardInput.Flush()

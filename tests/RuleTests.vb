@@ -54,13 +54,7 @@ Public Class RuleTests
             rig.Form.ListBox1.SelectedItem = Rig.Port
             Rig.Pause(1100)
             Rig.Same(Rig.Port, rig.Form.ListBox1.SelectedItem, "the pick after two ticks")
-            Process.Start("ln", "-s /dev/null /dev/ttyUSB8").WaitForExit()
-            Try
-                Rig.Expect(Function() rig.Form.ListBox1.Items.Contains("/dev/ttyUSB8"), "the new port")
-                Rig.Same(-1, rig.Form.ListBox1.SelectedIndex, "the pick after a new port")
-            Finally
-                IO.File.Delete("/dev/ttyUSB8")
-            End Try
+            rig.WithAnotherPort(Sub() Rig.Same(-1, rig.Form.ListBox1.SelectedIndex, "the pick after a new port"))
         End Using
     End Sub
 End Class
