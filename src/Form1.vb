@@ -44,7 +44,6 @@ Public Class Form1
         Dim temp As Integer
         Dim p As String
         Dim k As Integer
-        temp = 0
         i = 0
         temp = Lb_com1.Text
         For Each p In My.Computer.Ports.SerialPortNames
@@ -141,7 +140,6 @@ Public Class Form1
 
     '通信受信データ処理
     Private Sub SerialPort1_DataReceived(ByVal sender As Object, ByVal e As System.IO.Ports.SerialDataReceivedEventArgs) Handles SerialPort1.DataReceived
-        Dim i As Integer
         Dim addtext2 As MyDelegate
         Dim iuke As Integer
         Dim dbuff As Byte()
@@ -174,11 +172,10 @@ Public Class Form1
     ''' and the byte is treated as that reply, not as signal data.
     ''' </summary>
     Private Sub AddTextHex2(ByVal ivalue As Integer)             '実際に値を入れるsub
-        Dim i As Integer                                         'データ収集数
         Dim value0 As Byte
         Dim value As Integer
         Dim str1 As String
-        value0 = CInt(ivalue)
+        value0 = ivalue
         If Mo_01.Text = "1" Then
             Mo_02.Text = value0                                  '受信データ(10進数)をMo_02へ。
             ボタン処理()
@@ -418,8 +415,7 @@ Public Class Form1
             '0と1混ざりチェック
             If mon1 = 0 Then
                 If Cnt2_F.Text = 0 Then
-                    count2a = 0
-                    count2a = count2a + 51
+                    count2a = 51
                     Cnt2_F.Text = 1
                     Cnt2_1.Text = count2a
                 ElseIf Cnt2_F.Text = 1 Then
@@ -510,10 +506,8 @@ Public Class Form1
                     Cnt2_2.Text = 0
                     Cnt2_3.Text = 0
 
-                    Dim Count02 As Byte
-                    Count02 = Cnt01.Text
                     Dim Fo_bit01 As String
-                    Fo_bit01 = (L_AB2_3.Text)                                             'ビット数
+                    Fo_bit01 = L_AB2_3.Text                                             'ビット数
                     L_name1.Text = "ビット数: " & Fo_bit01
                     Dim ab As Byte
                     ab = L_AB2_2.Text
@@ -601,7 +595,6 @@ Public Class Form1
     Private Sub A_Block3()
         Dim S_output As Byte
         Dim value02 As String                                                  'データ内容(文字)
-        Dim value03 As Integer
         Dim i As Integer
         value02 = Tx03.Text
         Tx03.Text = ""
@@ -699,7 +692,7 @@ Public Class Form1
         Dim output1 As String
         Dim output2(), output3() As Byte
         Dim Gomur1 As String
-        Dim number1, number2, i, i2 As Integer
+        Dim number1, number2, i As Integer
         Gomur1 = Lb_Cord1.Text
         number1 = Gomur1.Length
         number2 = Math.Ceiling(number1 / 2)
@@ -742,18 +735,13 @@ Public Class Form1
     ''' </summary>
     Private Sub 設定送信()
         Dim Output1 As Byte
-        Dim Output2(), output3() As Byte
-        Dim Cnt1 As Integer
-        Dim Cnt2 As Integer
+        Dim Output2() As Byte
         Output1 = Lb_setei.Text
         SerialPort1.Parity = IO.Ports.Parity.None       'パリティなし
         ReDim Output2(0)
         Output2(0) = Output1
-        output3 = Output2
-        Cnt1 = 0
-        Cnt2 = output3.Length
         If SerialPort1.IsOpen = True Then
-            SerialPort1.Write(output3, Cnt1, Cnt2)
+            SerialPort1.Write(Output2, 0, Output2.Length)
         End If
     End Sub
 
