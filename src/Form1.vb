@@ -512,9 +512,9 @@ Public Class Form1
                     Dim ab As Byte
                     ab = L_AB2_2.Text
                     If ab >= 1 Then
-                        Dim Gomur1 As String
-                        Gomur1 = Tx03.Text
-                        Tx05.AppendText(Gomur1 & " ")
+                        Dim bits1 As String
+                        bits1 = Tx03.Text
+                        Tx05.AppendText(bits1 & " ")
                         Tx04.ForeColor = Color.Red
                         Tx04.Text = "16進数に変換できませんでした"
                     End If
@@ -552,12 +552,12 @@ Public Class Form1
                     ' Tx03, and that reversed text gives the hex pair. Worked example: received
                     ' "10100000" reverses to "00000101", hex "05".
                     If L_AB2_2.Text = 8 Then
-                        Dim Gomur1 As String
-                        Gomur1 = Tx03.Text
-                        Tx05.AppendText(Gomur1 & " ")
+                        Dim bits1 As String
+                        bits1 = Tx03.Text
+                        Tx05.AppendText(bits1 & " ")
                         'tx03 ( A_Block3 )
                         A_Block3()
-                        Gomur1 = Tx03.Text
+                        bits1 = Tx03.Text
                         Dim Count02 As Byte
                         Count02 = Cnt01.Text
                         Count02 = Count02 + 1
@@ -573,7 +573,7 @@ Public Class Form1
                         Dim sc As String
                         ' Eight binary digits are at most 255, so the Byte holds the value. Hex
                         ' gives no leading zero, hence PadLeft.
-                        sb = Convert.ToUInt32(Gomur1, 2)
+                        sb = Convert.ToUInt32(bits1, 2)
                         sc = Hex(sb)
                         sc = sc.PadLeft(2, "0")
                         Tx04.AppendText(sc)
@@ -691,16 +691,16 @@ Public Class Form1
         Dim value2 As Byte
         Dim output1 As String
         Dim output2(), output3() As Byte
-        Dim Gomur1 As String
+        Dim code1 As String
         Dim number1, number2, i As Integer
-        Gomur1 = Lb_Cord1.Text
-        number1 = Gomur1.Length
+        code1 = Lb_Cord1.Text
+        number1 = code1.Length
         number2 = Math.Ceiling(number1 / 2)
         ReDim output2(number2 - 1)
         number1 = 0
         Try
             For i = 0 To (number2 - 1)
-                output1 = Gomur1.Substring(number1, 2)
+                output1 = code1.Substring(number1, 2)
                 'byte型変換
                 value = Convert.ToInt32(output1, 16)
                 output2(i) = value
