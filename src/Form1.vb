@@ -57,21 +57,18 @@ Public Class Form1
             '何もしない
         ElseIf i = 0 Then                                                'COM接続が0の時
             ListBox1.Items.Clear()
-            If Lb_com4a.Text = 1 Then
-                Lb_com4b.Text = 1                                         '選択ポート位置にない
-            End If
         Else
             ListBox1.Items.Clear()
             For k = 0 To i - 1
                 ListBox1.Items.Add(str(k))                                   'ポートグループ作成
             Next
-            ' Lb_com4a is 1 only after a successful Open.
-            If Lb_com4a.Text = 1 Then
-                If Array.IndexOf(str, Lb_com3.Text) >= 0 Then
-                    '何もしない
-                Else
-                    Lb_com4b.Text = 1                                     '選択ポート位置にない
-                End If
+        End If
+        ' Lb_com4a is 1 only after a successful Open.
+        If temp <> i And Lb_com4a.Text = 1 Then
+            If Array.IndexOf(str, Lb_com3.Text) >= 0 Then
+                '何もしない
+            Else
+                Lb_com4b.Text = 1                                         '選択ポート位置にない
             End If
         End If
         '自動切断
