@@ -48,6 +48,11 @@ Public Class Rig
         Expect(Function() clock.ElapsedMilliseconds >= ms, "time")
     End Sub
 
+    ' Waits until the form takes the next byte as the start of a fresh display (F_CLR1 back at 1).
+    Public Sub Rearmed()
+        Expect(Function() Form.F_CLR1.Text = "1", "the display re-armed")
+    End Sub
+
     Public Sub BoardSaid(ByVal text As String)
         Expect(Function()
                    SyncLock BoardOutput
@@ -124,7 +129,8 @@ Public Class Rig
         Return seen
     End Function
 
-    ' Writes a signal as the board samples it: runs of marks and spaces in turn, from a mark.
+    ' Writes a signal as the board samples it: runs of marks and spaces in turn, from a mark, and
+    ' waits for the form to start a display with it (F_CLR1 at 2).
     Public Sub Send(ByVal ParamArray runs As Integer())
         Dim bits As New Text.StringBuilder
         For i As Integer = 0 To runs.Length - 1
@@ -135,6 +141,7 @@ Public Class Rig
         Using writer As New IO.FileStream(BoardEnd, IO.FileMode.Open, IO.FileAccess.Write, IO.FileShare.ReadWrite)
             writer.Write(data, 0, data.Length)
         End Using
+        Expect(Function() Form.F_CLR1.Text = "2", "the signal taken")
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose

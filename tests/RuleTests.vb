@@ -9,7 +9,7 @@ Public Class RuleTests
                                 New With {.Marks = 94, .Format = "NEC"}, New With {.Marks = 95, .Format = "*****"}}
                 rig.Send(leader.Marks, 45, 6, 60)
                 Rig.Expect(Function() rig.Form.L_name2.Text = "フォーマット： " & leader.Format, leader.Marks & " mark samples: " & leader.Format)
-                Rig.Pause(600)
+                rig.Rearmed()
             Next
         End Using
     End Sub
